@@ -16,7 +16,7 @@ Public Class CommonModel
     ''' order swapped when passing them on.
     ''' </summary>
     Public Sub PasswordChange(ByVal NewPassword As String, ByVal OldPassword As String)
-        MyBase.ExecutePasswordChange(CommonClass.DatabaseFileName, OldPassword, NewPassword)
+        MyBase.ExecutePasswordChange(CommonClass.DatabaseFile, OldPassword, NewPassword)
     End Sub
 
     Public Function SelectItemList(ByVal CategoryId As String) As PasswordManagerDataSet.ItemDataTable
