@@ -386,6 +386,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             AppearanceCaption = New AppearanceObject(Me)
+            Padding = New Padding(2, 8, 2, 2)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

@@ -416,9 +416,9 @@ Namespace CsWinFormsBlackApp
             '
             'PasswordCreateSimpleButton
             '
-            Me.PasswordCreateSimpleButton.Location = New System.Drawing.Point(395, 100)
+            Me.PasswordCreateSimpleButton.Location = New System.Drawing.Point(395, 99)
             Me.PasswordCreateSimpleButton.Name = "PasswordCreateSimpleButton"
-            Me.PasswordCreateSimpleButton.Size = New System.Drawing.Size(85, 24)
+            Me.PasswordCreateSimpleButton.Size = New System.Drawing.Size(85, 26)
             Me.PasswordCreateSimpleButton.TabIndex = 4
             Me.PasswordCreateSimpleButton.Text = "生成"
             '
@@ -558,13 +558,13 @@ Namespace CsWinFormsBlackApp
             Me.ItemPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
             Me.ItemPictureBox.Location = New System.Drawing.Point(100, 370)
             Me.ItemPictureBox.Name = "ItemPictureBox"
-            Me.ItemPictureBox.Size = New System.Drawing.Size(380, 180)
+            Me.ItemPictureBox.Size = New System.Drawing.Size(380, 120)
             Me.ItemPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
             Me.ItemPictureBox.TabIndex = 18
             '
             'ImageSetSimpleButton
             '
-            Me.ImageSetSimpleButton.Location = New System.Drawing.Point(100, 555)
+            Me.ImageSetSimpleButton.Location = New System.Drawing.Point(100, 495)
             Me.ImageSetSimpleButton.Name = "ImageSetSimpleButton"
             Me.ImageSetSimpleButton.Size = New System.Drawing.Size(100, 28)
             Me.ImageSetSimpleButton.TabIndex = 19
@@ -572,7 +572,7 @@ Namespace CsWinFormsBlackApp
             '
             'ImageDeleteSimpleButton
             '
-            Me.ImageDeleteSimpleButton.Location = New System.Drawing.Point(205, 555)
+            Me.ImageDeleteSimpleButton.Location = New System.Drawing.Point(205, 495)
             Me.ImageDeleteSimpleButton.Name = "ImageDeleteSimpleButton"
             Me.ImageDeleteSimpleButton.Size = New System.Drawing.Size(100, 28)
             Me.ImageDeleteSimpleButton.TabIndex = 20
@@ -580,7 +580,7 @@ Namespace CsWinFormsBlackApp
             '
             'SaveSimpleButton
             '
-            Me.SaveSimpleButton.Location = New System.Drawing.Point(380, 555)
+            Me.SaveSimpleButton.Location = New System.Drawing.Point(380, 495)
             Me.SaveSimpleButton.Name = "SaveSimpleButton"
             Me.SaveSimpleButton.Size = New System.Drawing.Size(100, 28)
             Me.SaveSimpleButton.TabIndex = 21
