@@ -35,7 +35,7 @@ Namespace CsWinFormsBlackApp
         End Function
 
         ''' <summary>
-        ''' 常駐時、設定のショートカットキーをホットキーとして登録する。user32がない環境ではホットキーなしで常駐する。
+        ''' 常駐時、設定のショートカットキーをホットキーとして登録する。user32（又はその関数）がない環境ではホットキーなしで常駐する。
         ''' </summary>
         Private Sub RegisterShortcut()
             Dim Modifiers As Integer = 0
@@ -44,7 +44,7 @@ Namespace CsWinFormsBlackApp
             If CommonClass.ShortcutShift Then Modifiers = Modifiers Or MOD_SHIFT
             Try
                 RegisterHotKey(Me.Handle, HotKeyId, Modifiers, CInt(CommonClass.ShortcutKey))
-            Catch ex As DllNotFoundException
+            Catch ex As TypeLoadException
             End Try
         End Sub
 
@@ -116,7 +116,7 @@ Namespace CsWinFormsBlackApp
                 MainNotifyIcon.Visible = False
                 Try
                     UnregisterHotKey(Me.Handle, HotKeyId)
-                Catch ex As DllNotFoundException
+                Catch ex As TypeLoadException
                 End Try
             End If
         End Sub
