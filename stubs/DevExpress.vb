@@ -377,6 +377,17 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             Appearance = New AppearanceObject(Me)
         End Sub
+
+        ''' <summary>
+        ''' Mono leaves out the text of a button too low for its font; it is drawn here then.
+        ''' </summary>
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If ClientSize.Height - 8 < TextRenderer.MeasureText(Text, Font).Height Then
+                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText),
+                                      TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            End If
+        End Sub
     End Class
 
     Public Class GroupControl
