@@ -102,12 +102,12 @@ Namespace CsWinFormsBlackApp
             End If
 
             ' ウィンドウの位置、大きさ、状態を保存する（最小化は通常として保存）
-            Dim Bounds As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
+            Dim WindowBounds As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
             My.Settings.WindowState = If(Me.WindowState = FormWindowState.Maximized, CInt(FormWindowState.Maximized), CInt(FormWindowState.Normal))
-            My.Settings.LocationX = Bounds.X
-            My.Settings.LocationY = Bounds.Y
-            My.Settings.Width = Bounds.Width
-            My.Settings.Heigth = Bounds.Height
+            My.Settings.LocationX = WindowBounds.X
+            My.Settings.LocationY = WindowBounds.Y
+            My.Settings.Width = WindowBounds.Width
+            My.Settings.Heigth = WindowBounds.Height
             My.Settings.ListSplitterPosition = ListSplitContainer.SplitterDistance
             My.Settings.DetailSplitterPosition = DetailSplitContainer.SplitterDistance
             My.Settings.Save()
