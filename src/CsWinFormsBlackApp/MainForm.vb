@@ -215,8 +215,13 @@ Namespace CsWinFormsBlackApp
         ''' 指定のカテゴリとアイテムを選択して詳細を表示する（検索、期限のお知らせから呼ばれる）
         ''' </summary>
         Public Sub ItemSelect(ByVal CategoryId As String, ByVal ItemId As String)
-            LoadCategoryList(CategoryId)
-            LoadItemList(CategoryId, ItemId)
+            ' カテゴリの選択が変わるとそのアイテム一覧が読み込まれる
+            For i As Integer = 0 To CategoryTable.Rows.Count - 1
+                If CType(CategoryTable.Rows(i), PasswordManagerDataSet.CategoryRow).Id = CategoryId Then CategoryImageListBoxControl.SelectedIndex = i
+            Next
+            For i As Integer = 0 To ItemTable.Rows.Count - 1
+                If CType(ItemTable.Rows(i), PasswordManagerDataSet.ItemRow).ItemId = ItemId Then ItemImageListBoxControl.SelectedIndex = i
+            Next
         End Sub
 
         Private Sub CategoryImageListBoxControl_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryImageListBoxControl.SelectedIndexChanged
