@@ -32,6 +32,8 @@ Public Class CategoryForm
         End Get
         Set(ByVal value As DevExpress.Utils.ImageCollection)
             CategoryImageCollection = value
+            CategoryImageComboBoxEdit.Properties.LargeImages = value
+            CategoryImageComboBoxEdit.Properties.SmallImages = value
         End Set
     End Property
     ''' <summary>

@@ -189,10 +189,11 @@ Public Class PasswordCreaterForm
         Dim data(3) As Byte
 
         '乱数生成クラス
-        Dim Generator As New RNGCryptoServiceProvider
+        Using Generator As New RNGCryptoServiceProvider
 
-        'ランダムなバイト列を生成して格納
-        Generator.GetBytes(data)
+            'ランダムなバイト列を生成して格納
+            Generator.GetBytes(data)
+        End Using
 
         'バイト列を整数にする
         Dim num As Integer = System.BitConverter.ToInt32(data, 0)

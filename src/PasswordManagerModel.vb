@@ -287,6 +287,7 @@ Public Class PasswordManagerModel
             NewRow.Mail = Tbl.Rows(i)("MAIL").ToString()
             NewRow.Path = Tbl.Rows(i)("PATH").ToString()
             NewRow.TermDate = Tbl.Rows(i)("TERM_DATE").ToString()
+            NewRow.Icon = Tbl.Rows(i)("ICON").ToString()
 
             Result.Rows.Add(NewRow)
 

@@ -74,10 +74,9 @@ Public Class SearchForm
             Return ItemImageCollection
         End Get
         Set(ByVal value As DevExpress.Utils.ImageCollection)
-            ' The list box's ImageList was bound to the designer's collection, and assigning here
-            ' does not rebind it. Icon indexes are still looked up in whatever collection this
-            ' field holds.
+            ' The list box draws from the same collection that the icon indexes are looked up in.
             ItemImageCollection = value
+            Me.SearchItemListImageListBoxControl.ImageList = value
         End Set
     End Property
 #End Region
@@ -124,10 +123,10 @@ Public Class SearchForm
         Try
             '検索処理呼び出し
             CorrectionDataSet = MainControl.GetSearchItemList(Me.SearchButtonEdit.Text.Trim)
-            ' If the call throws, ItemDataTable keeps the rows of the previous search, and the
-            ' loop below lists them again.
             ItemDataTable = CorrectionDataSet.Tables("Item")
         Catch ex As Exception
+            ' A failed search lists nothing, not the rows of the previous one.
+            ItemDataTable = New PasswordManagerDataSet.ItemDataTable
             'エラーメッセージ表示
             MessageBox.Show(String.Format(CommonMassage.UpdateError, ex.Message, ex.StackTrace), My.Application.Info.ProductName, MessageBoxButtons.OK)
         Finally

@@ -11,7 +11,6 @@ Public Class SqlServerCeDataAccessClass
     Private Transaction As SqlCeTransaction
 
     Public Sub PasswordChange(DataBaseFileName As String, OldPassword As String, NewPassword As String)
-        Dim SqlCeEngine44 As SqlCeEngine
         Dim NewConnectionString As String
         Dim OldConnectionString As String
 
@@ -29,21 +28,22 @@ Public Class SqlServerCeDataAccessClass
             NewConnectionString = "Data Source = " & DataBaseFileName & ";Password = " & NewPassword
         End If
 
-        SqlCeEngine44 = New SqlCeEngine(OldConnectionString)
-        ' Compacting into a connection string that names the same file rewrites the database under
-        ' the new password.
-        SqlCeEngine44.Compact(NewConnectionString)
+        Using SqlCeEngine44 As New SqlCeEngine(OldConnectionString)
+            ' Compacting into a connection string that names the same file rewrites the database under
+            ' the new password.
+            SqlCeEngine44.Compact(NewConnectionString)
+        End Using
     End Sub
 
     ''' <summary>
     ''' Returns True when the database opens with the given password, and False on any exception.
-    ''' Either way the connection is closed and cleared on return.
+    ''' A connection already open on this object is closed first. Either way the connection is
+    ''' closed and cleared on return.
     ''' </summary>
     Public Function PasswordCheck(DataBaseFileName As String, DatabasePassword As String) As Boolean
         Try
-            If Connection Is Nothing Then
-                OpenConnection(DataBaseFileName, DatabasePassword)
-            End If
+            CloseConnection()
+            OpenConnection(DataBaseFileName, DatabasePassword)
             If Connection Is Nothing Then
                 Return False
             Else
@@ -97,12 +97,16 @@ Public Class SqlServerCeDataAccessClass
             Return
         End If
         Transaction.Commit()
+        Transaction.Dispose()
+        Transaction = Nothing
     End Sub
     Public Sub RollBackTransaction()
         If Transaction Is Nothing Then
             Return
         End If
         Transaction.Rollback()
+        Transaction.Dispose()
+        Transaction = Nothing
     End Sub
 
 #Region "GetDataTable"
@@ -119,6 +123,7 @@ Public Class SqlServerCeDataAccessClass
         Catch ex As Exception
             Throw
         Finally
+            If Command IsNot Nothing Then Command.Dispose()
             Command = Nothing
         End Try
     End Function
@@ -143,6 +148,7 @@ Public Class SqlServerCeDataAccessClass
             Adapter.Fill(rtnDS)
             Return rtnDS.Tables(0)
         Finally
+            If Adapter IsNot Nothing Then Adapter.Dispose()
             Adapter = Nothing
             Command = Nothing
             rtnDS = Nothing
@@ -162,6 +168,7 @@ Public Class SqlServerCeDataAccessClass
         Catch ex As Exception
             Throw
         Finally
+            If Command IsNot Nothing Then Command.Dispose()
             Command = Nothing
         End Try
     End Sub
@@ -187,12 +194,12 @@ Public Class SqlServerCeDataAccessClass
     Private disposedValue As Boolean
 
     ''' <summary>
-    ''' Releases nothing. The connection is released only by CloseConnection.
+    ''' Closes the connection when it is still open.
     ''' </summary>
     Protected Overridable Sub Dispose(disposing As Boolean)
         If Not Me.disposedValue Then
             If disposing Then
-
+                CloseConnection()
             End If
         End If
 

@@ -12,6 +12,7 @@ Public Class TermForm
         End Get
         Set(value As ImageCollection)
             ItemImageCollection = value
+            ItemListImageListBoxControl.ImageList = value
         End Set
 
     End Property

@@ -111,6 +111,8 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeTransaction
+        Implements IDisposable
+
         Friend Inner As SqliteTransaction
 
         Friend Sub New(inner As SqliteTransaction)
@@ -123,6 +125,10 @@ Namespace System.Data.SqlServerCe
 
         Public Sub Rollback()
             Inner.Rollback()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Inner.Dispose()
         End Sub
     End Class
 
@@ -200,6 +206,8 @@ Namespace System.Data.SqlServerCe
     End Class
 
     Public Class SqlCeDataAdapter
+        Implements IDisposable
+
         Public Property SelectCommand As SqlCeCommand
 
         Public Function Fill(dataSet As DataSet) As Integer
@@ -209,9 +217,14 @@ Namespace System.Data.SqlServerCe
                 End Using
             End Using
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
     Public Class SqlCeEngine
+        Implements IDisposable
+
         Public Property LocalConnectionString As String
 
         Public Sub New(connectionString As String)
@@ -231,6 +244,9 @@ Namespace System.Data.SqlServerCe
                     vacuum.ExecuteNonQuery()
                 End Using
             End Using
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
 

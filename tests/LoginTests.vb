@@ -28,6 +28,8 @@ Public Class LoginTests
         Assert.False(IO.File.Exists(missing))
         Assert.True(dao.PasswordCheck(file, ""))
         Assert.False(dao.PasswordCheck(file, "x"))
+        dao.OpenConnection(file, "")
+        Assert.False(dao.PasswordCheck(file, "x"))
         dao.PasswordChange(file, "", "new")
         Assert.False(dao.PasswordCheck(file, ""))
         Assert.True(dao.PasswordCheck(file, "new"))

@@ -46,6 +46,7 @@ Public Class MainFormTests
         Using main As New MainForm, frm As New CategoryForm
             frm.CategoryId = "0"
             frm.ImageCollection = main.MainImageCollection
+            Assert.Same(main.MainImageCollection, frm.CategoryImageComboBoxEdit.Properties.SmallImages)
             Invoke(frm, "CategoryForm_Load", Nothing, EventArgs.Empty)
             frm.CategoryNameTextEdit.Text = " Second "
             frm.CategoryImageComboBoxEdit.SelectedIndex = 2

@@ -83,6 +83,7 @@ Public Class ModelTests
         Dim bare = Model.SelectItem("5")
         Assert.Equal({"", "", ""}, {bare.KeyId, bare.Mail, bare.TermDate})
         Assert.Equal(2, Model.SelectItem().Rows.Count)
+        Assert.Equal("Web", Model.SelectItem().Rows(0)("Icon"))
         Assert.Equal("Full", Common.SelectItemList("1").Rows(0)("Title"))
         Assert.Equal(1, Common.SelectItemList("1").Rows.Count)
 
@@ -170,6 +171,7 @@ Public Class ModelTests
         other.BeginTransaction()
         Call New PasswordManagerModel(other).InsertCategory(Category("2", "kept", "Key"))
         other.CommitTransaction()
+        Assert.Equal(1, other.GetDataTable("SELECT COUNT(*) FROM CATEGORY").Rows(0)(0))
         other.CloseConnection()
         Assert.Equal(1, Count("SELECT COUNT(*) FROM CATEGORY"))
     End Sub

@@ -57,9 +57,11 @@ Namespace CsWinFormsBlackApp
                     args = Environment.GetCommandLineArgs()
                     ' GetCommandLineArgs puts the program path at index 0, so a data file argument
                     ' is at index 1. ClickOnce activation data above starts directly with the
-                    ' file.
+                    ' file. As there, a file that doesn't exist is passed over.
                     If args.Length > 1 Then
-                        filePath = args(1)
+                        If IO.File.Exists(args(1)) Then
+                            filePath = args(1)
+                        End If
                     End If
                 End If
                 ' Path order: argument, saved setting, default file in My Documents, then a fresh
