@@ -28,10 +28,10 @@ Public Class SqlServerCeDataAccessClass
             NewConnectionString = "Data Source = " & DataBaseFileName & ";Password = " & NewPassword
         End If
 
-        Using SqlCeEngine44 As New SqlCeEngine(OldConnectionString)
+        Using Engine As New SqlCeEngine(OldConnectionString)
             ' Compacting into a connection string that names the same file rewrites the database under
             ' the new password.
-            SqlCeEngine44.Compact(NewConnectionString)
+            Engine.Compact(NewConnectionString)
         End Using
     End Sub
 
