@@ -6,24 +6,21 @@ Public Class VerForm
         VersionLabelControl.Text = String.Format("{0}.{1}.{2}", FileInfo.ProductMajorPart, FileInfo.ProductMinorPart, FileInfo.ProductBuildPart)   '文字列を代入
     End Sub
 
-    Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles CloseSimpleButton.Click
+    Private Sub CloseSimpleButton_Click(sender As Object, e As EventArgs) Handles CloseSimpleButton.Click
         Me.Close()
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim P As Process
         ' Passing a URL to Process.Start opens it in the user's default browser.
-        P = Process.Start("http://icons.example")
+        Process.Start("http://icons.example")
     End Sub
 
     Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        Dim P As Process
-        P = Process.Start("http://creativecommons.org/licenses/by/3.0/deed.ja")
+        Process.Start("http://creativecommons.org/licenses/by/3.0/deed.ja")
     End Sub
 
     Private Sub LinkLabel3_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-        Dim P As Process
-        P = Process.Start("http://www.vendor.example")
+        Process.Start("http://www.vendor.example")
     End Sub
 
 End Class
