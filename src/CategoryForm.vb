@@ -140,9 +140,9 @@ Public Class CategoryForm
 
 
         ' The row only carries values to SetCategory and is never added to the table.
-        Dim selectedRow As PasswordManagerDataSet.CategoryDataTable = New PasswordManagerDataSet.CategoryDataTable()
+        Dim categoryTable As PasswordManagerDataSet.CategoryDataTable = New PasswordManagerDataSet.CategoryDataTable()
 
-        Dim categoryRow As PasswordManagerDataSet.CategoryRow = selectedRow.NewRow()
+        Dim categoryRow As PasswordManagerDataSet.CategoryRow = categoryTable.NewRow()
 
         categoryRow.Id = CategoryIdArg
         categoryRow.CategoryName = CategoryNameTextEdit.Text.Trim()
