@@ -64,7 +64,7 @@ Public Class CommonModel
                 row.TermDate = .Rows(I)("TERM_DATE").ToString
                 row.Icon = .Rows(I)("ICON").ToString
 
-                ItemDataTable.Rows.Add(CType(row, DataRow))
+                ItemDataTable.Rows.Add(row)
             Next I
         End With
 
@@ -158,7 +158,7 @@ Public Class CommonModel
                 row.TermDate = .Rows(I)("TERM_DATE").ToString
                 row.Icon = .Rows(I)("ICON").ToString
 
-                ItemDataTable.Rows.Add(CType(row, DataRow))
+                ItemDataTable.Rows.Add(row)
             Next I
         End With
 
@@ -252,7 +252,7 @@ Public Class CommonModel
                 row.TermDate = .Rows(I)("TERM_DATE").ToString
                 row.Icon = .Rows(I)("ICON").ToString
 
-                ItemDataTable.Rows.Add(CType(row, DataRow))
+                ItemDataTable.Rows.Add(row)
             Next I
         End With
 
