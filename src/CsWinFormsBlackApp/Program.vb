@@ -27,8 +27,6 @@ Namespace CsWinFormsBlackApp
 
             DevExpress.Skins.SkinManager.EnableFormSkins()
 
-            DevExpress.Skins.SkinManager.EnableFormSkins()
-
             CommonClass.SkinName = My.Settings.SkinName
             DevExpress.LookAndFeel.UserLookAndFeel.Default.SetSkinStyle(CommonClass.SkinName)
             '多重起動防止
